@@ -35,6 +35,12 @@ Partial Public Class Form1
 
         myRouteService.Credentials = New System.Net.NetworkCredential("YOUR_MAPPOINT_USER_ID", "YOUR_MAPPOINT_PASSWORD")
 
+        'Point each service at the address in the program's settings (App.config):
+
+        myFindService.Url = ConfigurationManager.AppSettings("FindServiceUrl")
+        myRenderService.Url = ConfigurationManager.AppSettings("RenderServiceUrl")
+        myRouteService.Url = ConfigurationManager.AppSettings("RouteServiceUrl")
+
         'Initialize the Render Service UserInfoRenderHeader:
 
         myRenderService.UserInfoRenderHeaderValue = New MPNet.UserInfoRenderHeader

@@ -627,4 +627,347 @@ Namespace MPNet
         Public PinID As String
     End Class
 
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class LatLong
+
+        '''<remarks/>
+        Public Latitude As Double
+
+        '''<remarks/>
+        Public Longitude As Double
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/"),  _
+     System.Xml.Serialization.XmlIncludeAttribute(GetType(ViewByHeightWidth))>  _
+    Public Class MapView
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class ViewByHeightWidth
+        Inherits MapView
+
+        '''<remarks/>
+        Public Height As Double
+
+        '''<remarks/>
+        Public Width As Double
+
+        '''<remarks/>
+        Public CenterPoint As LatLong
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class MapViewRepresentations
+
+        '''<remarks/>
+        Public ByHeightWidth As ViewByHeightWidth
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Pushpin
+
+        '''<remarks/>
+        Public Label As String
+
+        '''<remarks/>
+        Public LatLong As LatLong
+
+        '''<remarks/>
+        Public IconDataSource As String
+
+        '''<remarks/>
+        Public IconName As String
+
+        '''<remarks/>
+        Public PinID As String
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class FindSpecification
+
+        '''<remarks/>
+        Public InputPlace As String
+
+        '''<remarks/>
+        Public DataSourceName As String
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class FindAddressSpecification
+
+        '''<remarks/>
+        Public InputAddress As Address
+
+        '''<remarks/>
+        Public DataSourceName As String
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Address
+
+        '''<remarks/>
+        Public FormattedAddress As String
+
+        '''<remarks/>
+        Public CountryRegion As String
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class FindResults
+
+        '''<remarks/>
+        Public NumberFound As Integer
+
+        '''<remarks/>
+        Public Results() As FindResult
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class FindResult
+
+        '''<remarks/>
+        Public FoundLocation As Location
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Location
+
+        '''<remarks/>
+        Public LatLong As LatLong
+
+        '''<remarks/>
+        Public BestMapView As MapViewRepresentations
+
+        '''<remarks/>
+        Public Address As Address
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class MapSpecification
+
+        '''<remarks/>
+        Public DataSourceName As String
+
+        '''<remarks/>
+        Public Options As MapOptions
+
+        '''<remarks/>
+        Public Pushpins() As Pushpin
+
+        '''<remarks/>
+        Public Views() As MapView
+
+        '''<remarks/>
+        Public Route As Route
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class MapOptions
+
+        '''<remarks/>
+        Public Format As ImageFormat
+
+        '''<remarks/>
+        Public Style As MapStyle
+
+        '''<remarks/>
+        Public FontSize As MapFontSize
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class ImageFormat
+
+        '''<remarks/>
+        Public Height As Integer
+
+        '''<remarks/>
+        Public Width As Integer
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Enum MapFontSize
+
+        '''<remarks/>
+        Smaller
+    End Enum
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class MapImage
+
+        '''<remarks/>
+        Public MimeData As MimeData
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class PixelCoord
+
+        '''<remarks/>
+        Public X As Integer
+
+        '''<remarks/>
+        Public Y As Integer
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class RouteSpecification
+
+        '''<remarks/>
+        Public DataSourceName As String
+
+        '''<remarks/>
+        Public Segments() As SegmentSpecification
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class SegmentSpecification
+
+        '''<remarks/>
+        Public Waypoint As Waypoint
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Waypoint
+
+        '''<remarks/>
+        Public Name As String
+
+        '''<remarks/>
+        Public Location As Location
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Route
+
+        '''<remarks/>
+        Public Itinerary As Itinerary
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Itinerary
+
+        '''<remarks/>
+        Public Segments() As Segment
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Segment
+
+        '''<remarks/>
+        Public Waypoint As Waypoint
+
+        '''<remarks/>
+        Public Directions() As Direction
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class Direction
+
+        '''<remarks/>
+        Public Instruction As String
+
+        '''<remarks/>
+        Public LatLong As LatLong
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Enum DistanceUnit
+
+        '''<remarks/>
+        Kilometer
+
+        '''<remarks/>
+        Mile
+    End Enum
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/"),  _
+     System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/", IsNullable:=False)>  _
+    Public Class CustomerInfoHeader
+        Inherits System.Web.Services.Protocols.SoapHeader
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/"),  _
+     System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/", IsNullable:=False)>  _
+    Public Class CustomerInfoFindHeader
+        Inherits CustomerInfoHeader
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/"),  _
+     System.Xml.Serialization.XmlRootAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/", IsNullable:=False)>  _
+    Public Class UserInfoFindHeader
+        Inherits UserInfoHeader
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class MapPointConstants
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class CountryRegionContext
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class VersionInfo
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class CountryRegionInfo
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class EntityType
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class DataSource
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class GetInfoOptions
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class FindNearbySpecification
+    End Class
+
+    '''<remarks/>
+    <System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://s.mappoint.net/mappoint-30/")>  _
+    Public Class SegmentPreference
+    End Class
+
 End Namespace
