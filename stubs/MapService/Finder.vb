@@ -1,6 +1,6 @@
 ' Stand-in for the gone map web service: FindAddress and Find search the small data file
-' Places.txt, shipped in this program. Each line: data source|country|kind (address or
-' place)|name or formatted address|latitude|longitude.
+' Places.txt, shipped in this program. Each line but the # comment: data source|country|kind
+' (address or place)|name or formatted address|latitude|longitude.
 Module Finder
 
     Public ReadOnly Entries As String()() = Load()
@@ -10,7 +10,7 @@ Module Finder
         Using reader As New StreamReader(GetType(Finder).Assembly.GetManifestResourceStream("Places.txt"))
             Do While reader.Peek() >= 0
                 Dim line As String = reader.ReadLine()
-                If line.Trim() <> "" Then lines.Add(line.Split("|"c))
+                If line.Trim() <> "" AndAlso Not line.StartsWith("#") Then lines.Add(line.Split("|"c))
             Loop
         End Using
         Return lines.ToArray()

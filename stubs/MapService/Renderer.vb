@@ -79,7 +79,7 @@ Module Renderer
                     .Longitude = Double.Parse(entry(5), Globalization.CultureInfo.InvariantCulture)}, view, width, height, unit)
                 If entry(2) = "place" AndAlso place.X >= 0 AndAlso place.X < width AndAlso place.Y >= 0 AndAlso place.Y < height Then
                     g.FillRectangle(Brushes.DimGray, place.X - 2, place.Y - 2, 4, 4)
-                    g.DrawString(entry(3), font, Brushes.DimGray, place.X + 4, place.Y - 6)
+                    g.DrawString(entry(3), font, Brushes.DimGray, place.X + 8, place.Y - 6)
                 End If
             Next
 
