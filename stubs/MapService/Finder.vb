@@ -48,15 +48,19 @@ Module Finder
     ''' and five for a place.
     ''' </summary>
     Private Function Locate(ByVal entry As String()) As MPNet.Location
-        Dim point As New MPNet.LatLong With {
-            .Latitude = Double.Parse(entry(4), Globalization.CultureInfo.InvariantCulture),
-            .Longitude = Double.Parse(entry(5), Globalization.CultureInfo.InvariantCulture)}
+        Dim point As MPNet.LatLong = PointOf(entry)
         Dim size As Double = If(entry(2) = "address", 0.5, 5)
         Return New MPNet.Location With {
             .LatLong = point,
             .Address = New MPNet.Address With {.FormattedAddress = entry(3), .CountryRegion = entry(1)},
             .BestMapView = New MPNet.MapViewRepresentations With {
                 .ByHeightWidth = New MPNet.ViewByHeightWidth With {.CenterPoint = point, .Height = size, .Width = size}}}
+    End Function
+
+    Public Function PointOf(ByVal entry As String()) As MPNet.LatLong
+        Return New MPNet.LatLong With {
+            .Latitude = Double.Parse(entry(4), Globalization.CultureInfo.InvariantCulture),
+            .Longitude = Double.Parse(entry(5), Globalization.CultureInfo.InvariantCulture)}
     End Function
 
     Private Function Key(ByVal text As String) As String

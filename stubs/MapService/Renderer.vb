@@ -6,7 +6,7 @@ Module Renderer
     Const KilometresPerDegree As Double = 111.32
     Const KilometresPerMile As Double = 1.609344
 
-    Private Function KilometresPerUnit(ByVal unit As MPNet.DistanceUnit) As Double
+    Public Function KilometresPerUnit(ByVal unit As MPNet.DistanceUnit) As Double
         Return If(unit = MPNet.DistanceUnit.Mile, KilometresPerMile, 1)
     End Function
 
@@ -74,9 +74,7 @@ Module Renderer
             g.Clear(Color.FromArgb(236, 232, 220))
 
             For Each entry As String() In Finder.Entries
-                Dim place As PointF = ToPixel(New MPNet.LatLong With {
-                    .Latitude = Double.Parse(entry(4), Globalization.CultureInfo.InvariantCulture),
-                    .Longitude = Double.Parse(entry(5), Globalization.CultureInfo.InvariantCulture)}, view, width, height, unit)
+                Dim place As PointF = ToPixel(Finder.PointOf(entry), view, width, height, unit)
                 If entry(2) = "place" AndAlso place.X >= 0 AndAlso place.X < width AndAlso place.Y >= 0 AndAlso place.Y < height Then
                     g.FillRectangle(Brushes.DimGray, place.X - 2, place.Y - 2, 4, 4)
                     g.DrawString(entry(3), font, Brushes.DimGray, place.X + 8, place.Y - 6)

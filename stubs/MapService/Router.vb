@@ -3,7 +3,6 @@
 Module Router
 
     Const EarthRadiusKilometres As Double = 6371.0
-    Const KilometresPerMile As Double = 1.609344
 
     ReadOnly Headings() As String = {"north", "northeast", "east", "southeast", "south", "southwest", "west", "northwest"}
 
@@ -21,9 +20,8 @@ Module Router
             Dim direction As New MPNet.Direction With {.LatLong = here.Location.LatLong}
             If i < stops.Length - 1 Then
                 Dim there As MPNet.Waypoint = stops(i + 1).Waypoint
-                Dim distance As Double = Kilometres(here.Location.LatLong, there.Location.LatLong)
-                Dim unitName As String = "km"
-                If unit = MPNet.DistanceUnit.Mile Then distance /= KilometresPerMile : unitName = "mi"
+                Dim distance As Double = Kilometres(here.Location.LatLong, there.Location.LatLong) / Renderer.KilometresPerUnit(unit)
+                Dim unitName As String = If(unit = MPNet.DistanceUnit.Mile, "mi", "km")
                 direction.Instruction = String.Format(Globalization.CultureInfo.InvariantCulture, "{0}: head {1} for {2:0.0} {3} to {4}",
                     here.Name, Heading(here.Location.LatLong, there.Location.LatLong), distance, unitName, there.Name)
             Else
