@@ -102,6 +102,7 @@ Partial Public Class Form1
 
                     Dim nr As New CandidatePicker
                     nr.ShowDialog(Me)
+                    nr.Dispose()
 
                 End If
 
@@ -195,7 +196,9 @@ Partial Public Class Form1
 
             Dim myMapImage As MPNet.MapImage() = myRenderService.GetMap(MS)
             ' Only the first returned image is shown; its bytes are decoded into a bitmap.
+            Dim oldImage As Image = pbMap.Image
             pbMap.Image = New Bitmap(New System.IO.MemoryStream(myMapImage(0).MimeData.Bits))
+            If oldImage IsNot Nothing Then oldImage.Dispose()
             sbStatus.Text = ""
 
         Catch ex As Exception
@@ -208,6 +211,9 @@ Partial Public Class Form1
     End Sub
 
     Private Sub tbMapWidth_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbMapWidth.Scroll
+
+        ' Until an address or place is found there is no view to size.
+        If myViews(0) Is Nothing Then Exit Sub
 
         ' The trackbar runs 1 to 400, so the view size runs 0.25 to 100; the starting value 2
         ' gives 0.5.

@@ -117,6 +117,8 @@ Public Class Form1Tests
     <Fact>
     Public Sub ZoomSetsASquareViewAndRedrawsOnMouseUp()
         Using form As Form1 = Service.NewForm()
+            ' Before any stop there is no view yet, and the slider must not fail on it.
+            MapServiceFixture.Raise(form.tbMapWidth, "OnScroll", EventArgs.Empty)
             MapServiceFixture.AddStop(form, "United States", "Redmond")
             Dim before As Image = form.pbMap.Image
 
