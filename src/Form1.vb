@@ -91,7 +91,6 @@ Partial Public Class Form1
 
                     Dim FR As MPNet.FindResult = foundAddressResults.Results(0)
 
-                    CenterPoint = New MPNet.LatLong
                     CenterPoint = FR.FoundLocation.LatLong
                     myViews(0) = FR.FoundLocation.BestMapView.ByHeightWidth
                     txtStreet.Text = FR.FoundLocation.Address.FormattedAddress.ToString
@@ -123,7 +122,6 @@ Partial Public Class Form1
 
                     Dim FinderPlaceResult As MPNet.FindResult = FinderPlaceResults.Results(0)
 
-                    CenterPoint = New MPNet.LatLong
                     CenterPoint = FinderPlaceResult.FoundLocation.LatLong
                     myViews(0) = FinderPlaceResult.FoundLocation.BestMapView.ByHeightWidth
 
