@@ -99,9 +99,9 @@ Partial Public Class Form1
                 If foundAddressResults.NumberFound > 1 Then
                     sbStatus.Text = "Found multiple candidates"
 
-                    Dim nr As New CandidatePicker
-                    nr.ShowDialog(Me)
-                    nr.Dispose()
+                    Dim picker As New CandidatePicker
+                    picker.ShowDialog(Me)
+                    picker.Dispose()
 
                 End If
 
